@@ -161,7 +161,7 @@ Public Class Form1
             ' made.
             If valor = "True" Then
                 WebBrowser1.Visible = False
-                Dim imag As New Bitmap(Application.StartupPath & "\PubbGestrEmail.gif")
+                Dim imag As New Bitmap(IO.Path.Combine(Application.StartupPath, "PubbGestrEmail.gif"))
                 PictureBox1.Image = imag
 
             Else
@@ -188,7 +188,7 @@ Public Class Form1
             If ling = "english" Then
 
                 WebBrowser1.Visible = False
-                Dim imag As New Bitmap(Application.StartupPath & "\PubbGestrEmail.gif")
+                Dim imag As New Bitmap(IO.Path.Combine(Application.StartupPath, "PubbGestrEmail.gif"))
 
                 PictureBox1.Image = imag
             Else
@@ -207,7 +207,7 @@ Public Class Form1
             End If
         Catch ex As Exception
             WebBrowser1.Visible = False
-            Dim imag As New Bitmap(Application.StartupPath & "\PubbGestrEmail.gif")
+            Dim imag As New Bitmap(IO.Path.Combine(Application.StartupPath, "PubbGestrEmail.gif"))
 
             PictureBox1.Image = imag
 
@@ -285,7 +285,7 @@ Public Class Form1
         iCheck_Excel_Version_Installed = 0
 
         Try
-            oReg_Key = Registry.ClassesRoot.OpenSubKey("\Outlook.Application\CurVer", False)
+            oReg_Key = Registry.ClassesRoot.OpenSubKey("Outlook.Application\CurVer", False)
 
             'verify that the key is not empty
             If oReg_Key Is Nothing Then
@@ -342,7 +342,7 @@ Public Class Form1
         If prov = "PubbGestrEmail" Then
         Else
             WebBrowser1.Visible = False
-            Dim imag As New Bitmap(Application.StartupPath & "\PubbGestrEmail.gif")
+            Dim imag As New Bitmap(IO.Path.Combine(Application.StartupPath, "PubbGestrEmail.gif"))
             PictureBox1.Image = imag
         End If
         ' The timer is stopped so the check runs only once.

@@ -129,7 +129,7 @@ Public Class Form4
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         filtra("Cartella", ComboBox1.Text)
     End Sub
-    Private Sub filtra(ByVal primo As String, ByVal valPrimo As String, Optional ByVal secondo As String = "", Optional ByVal valSecondo As String = "", Optional ByVal terzo As String = "", Optional ByVal valTerzo As String = "")
+    Friend Sub filtra(ByVal primo As String, ByVal valPrimo As String, Optional ByVal secondo As String = "", Optional ByVal valSecondo As String = "", Optional ByVal terzo As String = "", Optional ByVal valTerzo As String = "")
         Dim conn As New SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\DB-Email.s3db")
         Dim Ds As DataSet
         Dim sql As String

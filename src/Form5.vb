@@ -28,7 +28,7 @@ Public Class Form5
             PB1.Visible = True
             Label2.Visible = True
             ' Only files directly in the folder are read. Subfolders are not searched.
-            Dim fileNames() As String = System.IO.Directory.GetFiles(TextBox1.Text & "\")
+            Dim fileNames() As String = System.IO.Directory.GetFiles(TextBox1.Text)
             Dim c As Integer = 0
             Dim mittenome As String = ""
             Dim mittemail As String = ""
@@ -56,8 +56,8 @@ Public Class Form5
                         ' Searching for the line break plus "From:" matches only a header at the
                         ' start of a line. The +2 skips the two-char line break, so mittnom begins
                         ' at "From:". Only the first such line is used.
-                        mittnom = eml.Remove(0, eml.IndexOf(Environment.NewLine & "From:", StringComparison.OrdinalIgnoreCase) + 2)
-                        mittnom = mittnom.Remove(mittnom.IndexOf(Environment.NewLine))
+                        mittnom = eml.Remove(0, eml.IndexOf(vbCrLf & "From:", StringComparison.OrdinalIgnoreCase) + 2)
+                        mittnom = mittnom.Remove(mittnom.IndexOf(vbCrLf))
                         mittenome = mittnom
                         mittenome = mittenome.Replace("From:", "")
                         mittenome = mittenome.Replace("""", "")
@@ -84,8 +84,8 @@ Public Class Form5
                         End If
 
 
-                        dest = eml.Remove(0, eml.IndexOf(Environment.NewLine & "To:", StringComparison.OrdinalIgnoreCase) + 6)
-                        dest = dest.Remove(dest.IndexOf(Environment.NewLine))
+                        dest = eml.Remove(0, eml.IndexOf(vbCrLf & "To:", StringComparison.OrdinalIgnoreCase) + 6)
+                        dest = dest.Remove(dest.IndexOf(vbCrLf))
                         destinanome = dest.Remove(0, 1)
                         If destinanome.IndexOf("<") = -1 Then
                             destinanome = ""
@@ -104,7 +104,7 @@ Public Class Form5
                         ' The +8 skips the line break, "Date:" and one space. The next line keeps
                         ' five chars past the first colon, so "Day, DD Mon YYYY HH:MM:SS +ZZZZ"
                         ' becomes "Day, DD Mon YYYY HH:MM:SS" and then loses the weekday.
-                        dat = eml.Remove(0, eml.IndexOf(Environment.NewLine & "Date:", StringComparison.OrdinalIgnoreCase) + 8)
+                        dat = eml.Remove(0, eml.IndexOf(vbCrLf & "Date:", StringComparison.OrdinalIgnoreCase) + 8)
                         dat = dat.Remove(dat.IndexOf(":") + 6)
                         If Not dat.IndexOf(",") = -1 Then dat = dat.Remove(0, dat.IndexOf(",") + 1)
                         ' CDate parses with the current culture, and ToString writes it back in
@@ -113,8 +113,8 @@ Public Class Form5
                         Dim DELLADAT As Date = CDate(dat)
                         dat = DELLADAT.ToString
                         ' The +11 skips the line break, "Subject:" and one space.
-                        ogget = eml.Remove(0, eml.IndexOf(Environment.NewLine & "Subject:", StringComparison.OrdinalIgnoreCase) + 11)
-                        ogget = ogget.Remove(ogget.IndexOf(Environment.NewLine))
+                        ogget = eml.Remove(0, eml.IndexOf(vbCrLf & "Subject:", StringComparison.OrdinalIgnoreCase) + 11)
+                        ogget = ogget.Remove(ogget.IndexOf(vbCrLf))
 
                         Call aggiornaDB(fnm, TextBox1.Text & "\", "", mittenome, mittemail, destinanome, destimail, ogget, dat)
                     Else
@@ -299,9 +299,9 @@ Public Class Form5
                 Dim objStreamReader As New System.IO.StreamReader(fil, System.Text.Encoding.ASCII)
 
                 contenut = objStreamReader.ReadToEnd
-                intestaz = contenut.Remove(0, contenut.IndexOf(Environment.NewLine & "From:", StringComparison.OrdinalIgnoreCase) + 2)
+                intestaz = contenut.Remove(0, contenut.IndexOf(vbCrLf & "From:", StringComparison.OrdinalIgnoreCase) + 2)
                 intestaz = intestaz.Remove(0, intestaz.IndexOf(":", StringComparison.OrdinalIgnoreCase) + 1)
-                intestaz = intestaz.Remove(intestaz.IndexOf(Environment.NewLine))
+                intestaz = intestaz.Remove(intestaz.IndexOf(vbCrLf))
 
                 If intestaz.IndexOf("""") = -1 Then
                     mittenome = intestaz
@@ -329,8 +329,8 @@ Public Class Form5
                     mittemail = mittemail.Remove(mittemail.IndexOf(">"))
                 End If
 
-                rigamail = contenut.Remove(0, contenut.IndexOf(Environment.NewLine & "To:", StringComparison.OrdinalIgnoreCase) + 6)
-                rigamail = rigamail.Remove(rigamail.IndexOf(Environment.NewLine))
+                rigamail = contenut.Remove(0, contenut.IndexOf(vbCrLf & "To:", StringComparison.OrdinalIgnoreCase) + 6)
+                rigamail = rigamail.Remove(rigamail.IndexOf(vbCrLf))
                 destinanome = rigamail.Remove(0, 1)
                 If destinanome.IndexOf("<") = -1 Then
                     destinanome = ""
@@ -346,14 +346,14 @@ Public Class Form5
                 End If
 
 
-                data = contenut.Remove(0, contenut.IndexOf(Environment.NewLine & "Date:", StringComparison.OrdinalIgnoreCase) + 8)
+                data = contenut.Remove(0, contenut.IndexOf(vbCrLf & "Date:", StringComparison.OrdinalIgnoreCase) + 8)
                 data = data.Remove(data.IndexOf(":") + 6)
                 If Not data.IndexOf(",") = -1 Then data = data.Remove(0, data.IndexOf(",") + 1)
                 Dim DELLADAT As Date = CDate(data)
                 data = DELLADAT.ToString
 
-                oggetto = contenut.Remove(0, contenut.IndexOf(Environment.NewLine & "Subject:", StringComparison.OrdinalIgnoreCase) + 11)
-                oggetto = oggetto.Remove(oggetto.IndexOf(Environment.NewLine))
+                oggetto = contenut.Remove(0, contenut.IndexOf(vbCrLf & "Subject:", StringComparison.OrdinalIgnoreCase) + 11)
+                oggetto = oggetto.Remove(oggetto.IndexOf(vbCrLf))
 
                 Call aggiornaDB(destinamail, TextBox1.Text & "\", "", mittenome, mittemail, destinanome, destimail, oggetto, data)
                 Return True

@@ -1,0 +1,8 @@
+Namespace My
+    Partial Friend Class MyApplication
+
+        Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+            controllaAvvio()
+        End Sub
+    End Class
+End Namespace
