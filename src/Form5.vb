@@ -472,7 +472,8 @@ Public Class Form5
         esti = Replace(esti, "^", """")
         esti = Replace(esti, " < ", "", , , CompareMethod.Text)
         esti = Replace(esti, " > ", "", , , CompareMethod.Text)
-        Return esti
+        ' Replace gives Nothing for an empty text, which would fail the callers' own Replace.
+        Return If(esti, "")
     End Function
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click

@@ -20,10 +20,10 @@ Friend Module Banco
     End Property
 
     ''' <summary>
-    ''' Runs the test body on a new STA thread, after a fresh program folder: Italian, an empty
-    ''' archive and database, an empty Outlook store, and Outlook 2007 registered.
+    ''' Lays out a fresh program folder: Italian, an empty archive and database, an empty Outlook
+    ''' store, and Outlook 2007 registered.
     ''' </summary>
-    Friend Sub Esegui(ByVal corpo As Action, Optional ByVal rispondi As DialogResult = DialogResult.Yes)
+    Friend Sub Nuovo()
         For Each f As String In {"P.txt", "EmVe.txt", "Pred.txt", "Col.txt", "Cartella.txt", "sb.txt"}
             File.Delete(Path.Combine(Cartella, f))
         Next
@@ -39,6 +39,10 @@ Friend Module Banco
         GestEmail2.Limite = 500
         GestEmail2.EsPred = False
         GestEmail2.Pianificatore.Stop()
+    End Sub
+
+    ''' <summary>Runs the test body on a new STA thread and rethrows what it throws.</summary>
+    Friend Sub Esegui(ByVal corpo As Action, Optional ByVal rispondi As DialogResult = DialogResult.Yes)
         Messaggi.Clear()
         dialoghi.Clear()
         risposta = rispondi
@@ -74,7 +78,7 @@ Friend Module Banco
             If f.GetType.Name = "MessageBoxForm" Then
                 Messaggi.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 Dim bottoni = f.Controls.OfType(Of Button).ToList
-                Dim scelto = bottoni.FirstOrDefault(Function(b) b.DialogResult = risposta)
+                Dim scelto = bottoni.FirstOrDefault(Function(b) b.Text.Replace("&", "") = risposta.ToString)
                 If scelto Is Nothing Then scelto = bottoni.First
                 scelto.PerformClick()
             ElseIf dialoghi.ContainsKey(f.Name) AndAlso f.Modal Then
@@ -110,7 +114,7 @@ Friend Module Banco
     End Function
 
     ''' <summary>Adds an ElencoMail row as the program's imports do.</summary>
-    Friend Sub Riga(ByVal nome As String, ByVal percorso As String, ByVal cartellaMail As String, ByVal mittente As String, ByVal oggetto As String, Optional ByVal data As String = "05/03/2024 10:20:30")
+    Friend Sub Riga(ByVal nome As String, ByVal percorso As String, ByVal cartellaMail As String, ByVal mittente As String, ByVal oggetto As String)
         Using conn As New System.Data.SQLite.SQLiteConnection("Data Source=" & Path.Combine(Cartella, "DB-Email.s3db"))
             conn.Open()
             Dim cmd As New System.Data.SQLite.SQLiteCommand("INSERT INTO ElencoMail (NomeFile, Percorso, Cartella, MittenteNome, MittenteMail, DestinatarioNome, DestinatarioMail, Oggetto, Data) VALUES (@a, @b, @c, @d, 'm@x.it', 'Bruno', 'b@y.it', @e, @f)", conn)
@@ -119,7 +123,7 @@ Friend Module Banco
             cmd.Parameters.AddWithValue("@c", cartellaMail)
             cmd.Parameters.AddWithValue("@d", mittente)
             cmd.Parameters.AddWithValue("@e", oggetto)
-            cmd.Parameters.AddWithValue("@f", data)
+            cmd.Parameters.AddWithValue("@f", #3/5/2024 10:20:30 AM#.ToString)
             cmd.ExecuteNonQuery()
         End Using
     End Sub
@@ -150,3 +154,10 @@ Friend Module Banco
         Return file
     End Function
 End Module
+
+''' <summary>Each test starts in a fresh program folder.</summary>
+Public MustInherit Class Prova
+    Protected Sub New()
+        Nuovo()
+    End Sub
+End Class

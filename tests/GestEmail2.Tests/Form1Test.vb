@@ -1,4 +1,6 @@
 Public Class Form1Test
+    Inherits Prova
+
     <Fact>
     Sub AvvioScriveIlPercorsoPredefinitoEMostraITestiItaliani()
         Esegui(Sub()
