@@ -53,7 +53,8 @@ Public Class Form14
         Dim righe As Integer = cmd.ExecuteNonQuery()
         conn.Close()
         MsgBox("Archivio aggiornato, righe modificate = " & righe)
-        Form4.Button2.PerformClick()
+        ' Form4 reloads its list once this dialog has closed and it takes input again.
+        Form4.BeginInvoke(New MethodInvoker(AddressOf Form4.Button2.PerformClick))
         Me.Close()
     End Sub
 End Class

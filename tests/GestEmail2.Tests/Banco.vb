@@ -11,6 +11,7 @@ Friend Module Banco
     Friend Messaggi As New List(Of String)
     Private risposta As DialogResult
     Private dialoghi As New Dictionary(Of String, Action(Of Form))
+    Private erroreDialogo As Exception
 
     ''' <summary>The program's default form instances, as its own code reaches them.</summary>
     Friend ReadOnly Property Forms As GestEmail2.My.MyProject.MyForms
@@ -45,6 +46,7 @@ Friend Module Banco
     Friend Sub Esegui(ByVal corpo As Action, Optional ByVal rispondi As DialogResult = DialogResult.Yes)
         Messaggi.Clear()
         dialoghi.Clear()
+        erroreDialogo = Nothing
         risposta = rispondi
         Dim errore As Exception = Nothing
         Dim t As New Thread(Sub()
@@ -64,6 +66,7 @@ Friend Module Banco
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         t.Join()
+        If errore Is Nothing Then errore = erroreDialogo
         If errore IsNot Nothing Then Throw New Exception(errore.ToString, errore)
     End Sub
 
@@ -84,7 +87,15 @@ Friend Module Banco
             ElseIf dialoghi.ContainsKey(f.Name) AndAlso f.Modal Then
                 Dim azione = dialoghi(f.Name)
                 dialoghi.Remove(f.Name)
-                azione(f)
+                ' Run from the dialog's own loop, so that this timer can answer its message boxes.
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 azione(f)
+                                             Catch ex As Exception
+                                                 erroreDialogo = ex
+                                                 f.Close()
+                                             End Try
+                                         End Sub))
             End If
         Next
     End Sub

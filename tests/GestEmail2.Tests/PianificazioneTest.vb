@@ -30,7 +30,7 @@ Public Class PianificazioneTest
         If Now.Second > 50 Then Threading.Thread.Sleep(11000)
         Esegui(Sub()
                    Forms.Form11.Show()
-                   Forms.Form11.ComboBox1.Text = Now.ToString("dddd", Globalization.CultureInfo.GetCultureInfo("it-IT")).Replace("ì", "ì") & "/" & Now.DayOfWeek.ToString
+                   Forms.Form11.ComboBox1.Text = "Tutti i giorni/Every Day"
                    Forms.Form11.RadioButton1.Checked = True
                    Forms.Form11.MTB1.Text = Now.ToString("HH:mm")
                    Forms.Form11.TreeView1.Nodes(0).Checked = True
