@@ -79,6 +79,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono's ToolStripTextBox does not raise Click when its box is clicked: its TextBox does.
+        AddHandler ToolStripTextBox1.TextBox.Click, AddressOf ToolStripTextBox1_Click
+        AddHandler ToolStripTextBox2.TextBox.Click, AddressOf ToolStripTextBox2_Click
 
         ' Any exception aborts the remaining steps: the settings check, the banner and the timer
         ' start are all skipped.
