@@ -98,6 +98,7 @@ Partial Class Form2
         Me.Label2.Location = New System.Drawing.Point(638, 170)
         Me.Label2.TabIndex = 7
         Me.Label2.Text = "Elaborazione in corso..."
+        Me.Label2.Visible = False
         Me.Label2.Name = "Label2"
         '
         'PB1

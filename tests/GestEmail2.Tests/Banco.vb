@@ -25,6 +25,9 @@ Friend Module Banco
     ''' store, and Outlook 2007 registered.
     ''' </summary>
     Friend Sub Nuovo()
+        For Each vecchia As String In {Archivio, Negozio}
+            If vecchia IsNot Nothing AndAlso Directory.Exists(vecchia) Then Directory.Delete(vecchia, True)
+        Next
         For Each f As String In {"P.txt", "EmVe.txt", "Pred.txt", "Col.txt", "Cartella.txt", "sb.txt"}
             File.Delete(Path.Combine(Cartella, f))
         Next

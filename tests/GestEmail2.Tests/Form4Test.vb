@@ -100,7 +100,7 @@ Public Class Form4Test
 
     <Fact>
     Sub EsportaInCsvLeRigheDellaGriglia()
-        Dim dove As String = Path.GetTempPath.TrimEnd("/"c)
+        Dim dove As String = Archivio.TrimEnd("/"c)
         Esegui(Sub()
                    TreRighe()
                    Forms.Form4.Show()
