@@ -56,7 +56,7 @@ Public Class Form10
             For r As Integer = 1 To msg.Recipients.Count
                 destinatari.Add("""" & msg.Recipients.Item(r).Name & """ <" & msg.Recipients.Item(r).Address & ">")
             Next
-            Dim eml As String = "Date: " & msg.SentOn.ToString("ddd, dd MMM yyyy HH:mm:ss +0000", Globalization.CultureInfo.InvariantCulture) & vbCrLf & _
+            Dim eml As String = "Date: " & msg.SentOn.ToString("ddd, dd MMM yyyy HH:mm:ss ", Globalization.CultureInfo.InvariantCulture) & msg.SentOn.ToString("zzz").Replace(":", "") & vbCrLf & _
                 "From: """ & msg.SenderName & """ <" & msg.SenderEmailAddress & ">" & vbCrLf & _
                 "To: " & String.Join(", ", destinatari) & vbCrLf & _
                 "Subject: " & msg.Subject & vbCrLf & _

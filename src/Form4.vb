@@ -339,7 +339,7 @@ Public Class Form4
         Else
             Dim nomefile As String
             nomefile = System.IO.Path.GetFileName(archivio)
-            nomefile = Application.StartupPath & "\Archivio Email\" & DataGridView1.SelectedRows(0).Cells(2).Value & "\" & nomefile
+            nomefile = Application.StartupPath & "\Archivio Email\" & DataGridView1.SelectedRows(0).Cells(3).Value & "\" & nomefile
             If System.IO.File.Exists(nomefile) Then
                 System.Diagnostics.Process.Start(nomefile)
             Else

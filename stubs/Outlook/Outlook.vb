@@ -57,8 +57,12 @@ Public Class [NameSpace]
         End Get
     End Property
 
-    ''' <summary>Opens a PST stand-in: a folder laid out as a store. It becomes the last store.</summary>
+    ''' <summary>
+    ''' Opens a PST stand-in: a folder laid out as a store. It becomes the last store. A path that
+    ''' does not exist gets a new, empty store, as Outlook creates a new PST file there.
+    ''' </summary>
     Public Sub AddStore(ByVal percorso As Object)
+        Directory.CreateDirectory(CStr(percorso))
         aggiunti.Add(CStr(percorso))
     End Sub
 

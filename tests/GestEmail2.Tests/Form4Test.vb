@@ -94,7 +94,16 @@ Public Class Form4Test
                    Assert.Equal("Access denied", errore.InnerException.Message)
                    Forms.Form4.DataGridView1.Rows(1).Selected = True
                    doppioClic.Invoke(Forms.Form4.DataGridView1, {New DataGridViewCellEventArgs(1, 1)})
+                   ' A stale Percorso falls back to "Archivio Email\<Cartella>" beside the program.
+                   Riga("d.msg", Archivio & "spostata/", "Lavoro", "Dario", "Vecchia")
+                   File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(Cartella, "Archivio Email", "Lavoro")).FullName, "d.msg"), "")
+                   Forms.Form4.Close()
+                   Forms.Form4.Show()
+                   Forms.Form4.DataGridView1.Rows(3).Selected = True
+                   errore = Assert.Throws(Of Reflection.TargetInvocationException)(Function() doppioClic.Invoke(Forms.Form4.DataGridView1, {New DataGridViewCellEventArgs(1, 3)}))
+                   Assert.Equal("Access denied", errore.InnerException.Message)
                End Sub)
+        Directory.Delete(Path.Combine(Cartella, "Archivio Email"), True)
         Assert.Equal({"Il file scelto non è più presente nel percorso memorizzato!"}, Messaggi)
     End Sub
 

@@ -20,10 +20,16 @@ Public Class Form9Form10Test
                    Forms.Form4.Show()
                    Assert.Equal(2, Forms.Form4.DataGridView1.RowCount)
                    Assert.Equal(0, New Outlook.Application().GetNamespace("MAPI").Folders.Count)
+                   ' A path that does not exist opens as a new, empty store.
+                   Forms.Form9.TextBox1.Text = Path.Combine(Archivio, "nuovo.pst")
+                   Forms.Form9.Button2.PerformClick()
+                   Assert.Equal({"nuovo.pst"}, Forms.Form9.TreeView1.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+                   Forms.Form9.TreeView1.Nodes(0).Checked = True
+                   Forms.Form9.Button3.PerformClick()
                End Sub)
         Assert.Single(Directory.GetFiles(Archivio & "Posta in arrivo"))
         Assert.Single(Directory.GetFiles(Archivio & "Posta inviata"))
-        Assert.Equal({"Esportazione terminata, numero di email salvate = 2"}, Messaggi)
+        Assert.Equal({"Esportazione terminata, numero di email salvate = 2", "Esportazione terminata, numero di email salvate = 0"}, Messaggi)
     End Sub
 
     <Fact>
