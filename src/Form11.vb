@@ -137,21 +137,21 @@ Public Class Form11
                 linea = LeggiFile2.ReadLine
                 ' The first character picks the mode: A is a time for MTB1, B is minutes after
                 ' startup, and C is a repeat interval in minutes.
-                If linea.Substring(0, 1) = "A" Then
+                If Mid(linea, 1, 1) = "A" Then
                     RadioButton1.Checked = True
                     Radiobutton2.Checked = False
                     CheckBox3.Checked = False
                     MTB1.ReadOnly = False
                     MTB2.ReadOnly = True
                     MTB1.Text = linea.Substring(1)
-                ElseIf linea.Substring(0, 1) = "B" Then
+                ElseIf Mid(linea, 1, 1) = "B" Then
                     Radiobutton2.Checked = True
                     RadioButton1.Checked = False
                     CheckBox3.Checked = False
                     MTB2.ReadOnly = False
                     MTB1.ReadOnly = True
                     MTB2.Text = linea.Substring(1)
-                ElseIf linea.Substring(0, 1) = "C" Then
+                ElseIf Mid(linea, 1, 1) = "C" Then
                     Radiobutton2.Checked = False
                     RadioButton1.Checked = False
                     CheckBox3.Checked = True
@@ -216,14 +216,15 @@ Public Class Form11
             ScriviFile2.WriteLine(CheckBox1.Checked)
             ScriviFile2.WriteLine(CheckBox2.Checked)
             ScriviFile2.WriteLine(ComboBox1.Text)
-            ' If no mode box is checked, no mode line is written, and the loader then reads the
-            ' first folder line in its place.
+            ' If no mode box is checked, the mode line is empty, so the folder lines keep their place.
             If RadioButton1.Checked Then
                 ScriviFile2.WriteLine("A" + MTB1.Text)
             ElseIf Radiobutton2.Checked Then
                 ScriviFile2.WriteLine("B" + MTB2.Text)
             ElseIf CheckBox3.Checked Then
                 ScriviFile2.WriteLine("C" + ComboBox6.Text)
+            Else
+                ScriviFile2.WriteLine()
             End If
             Dim i As Short
             For i = 0 To TreeView1.Nodes.Count - 1

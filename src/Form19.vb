@@ -154,7 +154,11 @@ Public Class Form19
 
 
         Catch ex As Exception
-
+            Timer1.Stop()
+            If OleDB_Conn IsNot Nothing Then OleDB_Conn.Close()
+            If Command IsNot Nothing Then Command.Close()
+            MsgBox("errore " & ex.Message)
+            Me.Close()
         End Try
 
     End Sub

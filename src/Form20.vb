@@ -47,12 +47,10 @@ Public Class Form20
                 line = ""
                 ris = 0
                 ListBox1.Items.Clear()
-                ' The body runs before the end-of-stream check, so an empty file still makes one
-                ' ReadLine call.
-                Do
+                Do While objReader.EndOfStream() = False
                     line = objReader.ReadLine()
                     ListBox1.Items.Add(line)
-                Loop While objReader.EndOfStream() = False
+                Loop
                 objReader.Close()
 
             End If
@@ -135,9 +133,8 @@ Public Class Form20
         Else
             ' Walks backwards so that RemoveAt does not shift the indexes still to be visited.
             For p As Int16 = ListBox1.Items.Count - 1 To 0 Step -1
-                ' This is a substring match, so any saved line containing the node text anywhere,
-                ' including in the path, is removed before the new pair is added.
-                If ListBox1.Items(p).ToString.IndexOf(TreeView2.Nodes(primoSel).Text) <> -1 Then
+                ' Only the line of this folder, its key followed by the last "***", is replaced.
+                If ListBox1.Items(p).ToString.StartsWith(TreeView2.Nodes(primoSel).Text) And ListBox1.Items(p).ToString.LastIndexOf("***") = TreeView2.Nodes(primoSel).Text.Length Then
                     ListBox1.Items.RemoveAt(p)
                 End If
             Next

@@ -273,8 +273,10 @@ Public Class Form4
         End Try
 
         ' Single quotes are doubled because the text is placed inside a quoted literal in the
-        ' DataView RowFilter expression.
+        ' DataView RowFilter expression, and wildcards and brackets are bracketed so that LIKE
+        ' takes them as they are.
         Dim testo As String = TextBox1.Text.Replace("'", "''")
+        testo = System.Text.RegularExpressions.Regex.Replace(testo, "[\[\]*%]", "[$0]")
         If ComboBox4.Text <> "" Then
             Dim myView As New DataView
             myView.Table = Ds.Tables(0)
@@ -515,11 +517,13 @@ Public Class Form4
     End Sub
     ''' <summary>
     ''' Writes one header line of column names, then one line per grid row, with fields separated by
-    ''' ";" and the trailing ";" removed. An existing file at that path is overwritten.
+    ''' ";" and the trailing ";" removed, and a field holding ";", a quote or a line break quoted.
+    ''' An existing file at that path is overwritten.
     ''' </summary>
     Public Sub espcsv(ByVal file As String)
         Dim i, a As Integer
         Dim riga As String = ""
+        Dim campo As String
         Dim wr As New StreamWriter(file, False)
         For a = 0 To DataGridView1.Columns.Count - 1
             riga = riga & DataGridView1.Columns(a).Name.ToString & ";"
@@ -531,7 +535,9 @@ Public Class Form4
         For a = 0 To DataGridView1.Rows.Count - 1
             riga = ""
             For i = 0 To DataGridView1.Columns.Count - 1
-                riga = riga & DataGridView1.Rows(a).Cells(i).Value.ToString & ";"
+                campo = DataGridView1.Rows(a).Cells(i).Value.ToString
+                If campo.IndexOfAny({";"c, """"c, vbCr(0), vbLf(0)}) <> -1 Then campo = """" & campo.Replace("""", """""") & """"
+                riga = riga & campo & ";"
             Next
             riga = riga.Substring(0, riga.Length - 1)
             wr.WriteLine(riga)

@@ -86,14 +86,14 @@ Public Class Form5
 
                         dest = eml.Remove(0, eml.IndexOf(vbCrLf & "To:", StringComparison.OrdinalIgnoreCase) + 6)
                         dest = dest.Remove(dest.IndexOf(vbCrLf))
-                        destinanome = dest.Remove(0, 1)
+                        destinanome = dest.Replace("""", "")
                         If destinanome.IndexOf("<") = -1 Then
                             destinanome = ""
                         Else
-                            ' Cutting two chars before "<" drops the closing quote and the space,
-                            ' leaving Name. The display name is kept only when the line has an
+                            ' The quotes are gone, and cutting at "<" and the space before it
+                            ' leaves Name. The display name is kept only when the line has an
                             ' angle-bracketed address.
-                            destinanome = destinanome.Remove(destinanome.IndexOf("<") - 2)
+                            destinanome = destinanome.Remove(destinanome.IndexOf("<")).TrimEnd
                         End If
                         If dest.IndexOf("<") = -1 Then
                             destimail = dest
@@ -254,7 +254,7 @@ Public Class Form5
             Else
                 reader.Read(BArray, 0, 4096)
             End If
-            TextBox2.Text &= System.Text.Encoding.ASCII.GetString(BArray)
+            TextBox2.Text &= System.Text.Encoding.ASCII.GetString(BArray, 0, Math.Min(4096, reader.Length - i))
         Next
         reader.Close()
 
@@ -294,11 +294,12 @@ Public Class Form5
             Else
                 numero += 1
                 nometemp = TextBox1.Text & "\" & "temp" & "\" & numero.ToString & ".txt"
-                System.IO.File.Copy(fil, nometemp)
+                System.IO.File.Copy(fil, nometemp, True)
                 ' The ASCII decoder turns every non-ASCII byte into "?".
                 Dim objStreamReader As New System.IO.StreamReader(fil, System.Text.Encoding.ASCII)
 
                 contenut = objStreamReader.ReadToEnd
+                objStreamReader.Close()
                 intestaz = contenut.Remove(0, contenut.IndexOf(vbCrLf & "From:", StringComparison.OrdinalIgnoreCase) + 2)
                 intestaz = intestaz.Remove(0, intestaz.IndexOf(":", StringComparison.OrdinalIgnoreCase) + 1)
                 intestaz = intestaz.Remove(intestaz.IndexOf(vbCrLf))
@@ -306,7 +307,7 @@ Public Class Form5
                 If intestaz.IndexOf("""") = -1 Then
                     mittenome = intestaz
                 Else
-                    mittenome = intestaz.Remove(0, 1)
+                    mittenome = intestaz.TrimStart.Remove(0, 1)
                 End If
 
                 If mittenome.IndexOf("<") = -1 Then
@@ -331,11 +332,11 @@ Public Class Form5
 
                 rigamail = contenut.Remove(0, contenut.IndexOf(vbCrLf & "To:", StringComparison.OrdinalIgnoreCase) + 6)
                 rigamail = rigamail.Remove(rigamail.IndexOf(vbCrLf))
-                destinanome = rigamail.Remove(0, 1)
+                destinanome = rigamail.Replace("""", "")
                 If destinanome.IndexOf("<") = -1 Then
                     destinanome = ""
                 Else
-                    destinanome = destinanome.Remove(destinanome.IndexOf("<") - 2)
+                    destinanome = destinanome.Remove(destinanome.IndexOf("<")).TrimEnd
                 End If
 
                 If rigamail.IndexOf("<") = -1 Then
@@ -420,6 +421,8 @@ Public Class Form5
                     ogg = True
                 End If
             Loop
+            rdr.Close()
+            myCon.Close()
 
             myCon2 = New System.Data.SQLite.SQLiteConnection("Providername=System.Data.SQLite;Data Source=" & Application.StartupPath & "\DB-Email.s3db")
             myCon2.Open()

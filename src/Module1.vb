@@ -95,8 +95,8 @@ Module Module1
         PCancella = CBool(righe(0))
         PNonLette = CBool(righe(1))
         PGiorno = righe(2)
-        PModo = righe(3).Substring(0, 1)
-        PValore = righe(3).Substring(1)
+        PModo = Mid(righe(3), 1, 1)
+        PValore = Mid(righe(3), 2)
         PCartelle = New List(Of String)
         For i As Integer = 4 To righe.Length - 1
             PCartelle.Add(righe(i))

@@ -37,6 +37,9 @@ Public Class Form4Test
                    Forms.Form4.ComboBox4.Text = "MittenteNome"
                    Forms.Form4.TextBox1.Text = "Anna"
                    Assert.Equal({"Fattura marzo"}, Oggetti(Forms.Form4.DataGridView1))
+                   ' Wildcards and brackets are searched as they are typed.
+                   Forms.Form4.TextBox1.Text = "A*n[a"
+                   Assert.Empty(Oggetti(Forms.Form4.DataGridView1))
                End Sub)
     End Sub
 
@@ -142,5 +145,17 @@ Public Class Form4Test
         Assert.Equal({"Fattura marzo", "Riunione", "Cena da Anna", "Nuova"}, access.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Oggetto"))).ToArray)
         Assert.Equal(#3/5/2024 10:20:30 AM#, CDate(access.Rows(0)("Data")))
         Assert.Equal({"Esportazione terminata", "Esportazione terminata"}, Messaggi)
+        ' A failed export says so once and stops.
+        Sql("ALTER TABLE ElencoMail RENAME TO Vecchia", "email-studio.mdb")
+        Try
+            Esegui(Sub()
+                       Forms.Form4.Show()
+                       Forms.Form4.InDatabaseAccessToolStripMenuItem.PerformClick()
+                       Attendi(3500)
+                   End Sub)
+        Finally
+            Sql("ALTER TABLE Vecchia RENAME TO ElencoMail", "email-studio.mdb")
+        End Try
+        Assert.StartsWith("errore ", Assert.Single(Messaggi))
     End Sub
 End Class

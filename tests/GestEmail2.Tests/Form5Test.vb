@@ -17,11 +17,30 @@ Public Class Form5Test
     Sub ImportaUnaCartellaDiFileEml()
         Dim dir As String = Path.Combine(Archivio, "eml")
         Directory.CreateDirectory(dir)
-        File.WriteAllText(Path.Combine(dir, "fattura.eml"), "Received: from posta" & vbCrLf & "Date: Tue, 05 Mar 2024 10:20:30 +0100" & vbCrLf & "From: ""Anna Rossi"" <anna@x.it>" & vbCrLf & "To: ""Bruno Bianchi"" <bruno@y.it>" & vbCrLf & "Subject: Fattura marzo" & vbCrLf & vbCrLf & "Testo" & vbCrLf)
+        File.WriteAllText(Path.Combine(dir, "fattura.eml"), Eml(" ""Anna Rossi"" <anna@x.it>", """Bruno Bianchi"" <bruno@y.it>"))
+        ' A name without quotes keeps all its letters.
+        File.WriteAllText(Path.Combine(dir, "nota.eml"), Eml(" ""Anna Rossi"" <anna@x.it>", "Bruno Bianchi <bruno@y.it>"))
         Esegui(Sub() Importa(dir))
-        Assert.Equal({"fattura.eml", dir & "\", "", "Anna Rossi", "anna@x.it", "Bruno Bianchi", "bruno@y.it", "Fattura marzo", inviata.ToString}, Campi(Sql("SELECT * FROM ElencoMail").Rows(0)))
-        Assert.Equal({"Database Aggiornato, numero di email importate = 1"}, Messaggi)
+        Dim righe = Sql("SELECT * FROM ElencoMail ORDER BY NomeFile").Rows
+        Assert.Equal({"fattura.eml", dir & "\", "", "Anna Rossi", "anna@x.it", "Bruno Bianchi", "bruno@y.it", "Fattura marzo", inviata.ToString}, Campi(righe(0)))
+        Assert.Equal("Bruno Bianchi", righe(1)("DestinatarioNome"))
+        Assert.Equal({"Database Aggiornato, numero di email importate = 2"}, Messaggi)
     End Sub
+
+    <Fact>
+    Sub UnMittenteVuotoSiLeggeComeTestoInOgniFile()
+        Dim dir As String = Path.Combine(Archivio, "eml")
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(Path.Combine(dir, "a.eml"), Eml("", "Bruno Bianchi <bruno@y.it>"))
+        File.WriteAllText(Path.Combine(dir, "b.eml"), Eml("", """Bruno Bianchi"" <bruno@y.it>"))
+        Esegui(Sub() Importa(dir))
+        Assert.Equal({"Bruno Bianchi", "Bruno Bianchi"}, Sql("SELECT DestinatarioNome FROM ElencoMail ORDER BY NomeFile").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray)
+        Assert.Equal({"Database Aggiornato, numero di email importate = 2"}, Messaggi)
+    End Sub
+
+    Private Function Eml(ByVal da As String, ByVal a As String) As String
+        Return "Received: from posta" & vbCrLf & "Date: Tue, 05 Mar 2024 10:20:30 +0100" & vbCrLf & "From:" & da & vbCrLf & "To: " & a & vbCrLf & "Subject: Fattura marzo" & vbCrLf & vbCrLf & "Testo" & vbCrLf
+    End Function
 
     <Fact>
     Sub ImportaUnaCartellaDiFileMsgERegistraGliErrori()

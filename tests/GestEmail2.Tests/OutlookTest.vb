@@ -33,6 +33,14 @@ Public Class OutlookTest
                End Sub)
         Assert.Equal({"False", "False", "Tutti i giorni/Every Day", "C5", "Posta in arrivo***Archivio"}, File.ReadAllLines(Path.Combine(Cartella, "P.txt")))
         Assert.Equal({"True", "7"}, File.ReadAllLines(Path.Combine(Cartella, "EmVe.txt")))
+        ' With no mode chosen, the folders are still restored.
+        Esegui(Sub()
+                   Forms.Form11.Show()
+                   Forms.Form11.CheckBox3.Checked = False
+                   Forms.Form11.Button1.PerformClick()
+                   Forms.Form11.Show()
+                   Assert.True(Forms.Form11.TreeView1.Nodes(1).Checked)
+               End Sub)
     End Sub
 
     <Fact>
@@ -48,18 +56,23 @@ Public Class OutlookTest
     <Fact>
     Sub Form20SalvaIlPercorsoDiUnaCartella()
         Negozio3()
+        File.WriteAllText(Path.Combine(Cartella, "Pred.txt"), "")
         Esegui(Sub()
                    Forms.Form20.Show()
                    Assert.Equal({"Archivio", "Archivio***Posta in arrivo", "Archivio***Posta inviata", "ArchivioPosta in arrivo***Vecchia"}, Testi(Forms.Form20.TreeView2))
                    Forms.Form20.TreeView2.Nodes(1).Checked = True
                    Forms.Form20.TextBox2.Text = "/tmp/dest"
                    Forms.Form20.Button1.PerformClick()
+                   ' The store's own line leaves its folders' lines alone.
+                   Forms.Form20.TreeView2.Nodes(1).Checked = False
+                   Forms.Form20.TreeView2.Nodes(0).Checked = True
+                   Forms.Form20.Button1.PerformClick()
                    Forms.Form20.Button3.PerformClick()
                    Forms.Form20.Show()
-                   Assert.Equal({"Archivio***Posta in arrivo***/tmp/dest"}, Forms.Form20.ListBox1.Items.Cast(Of String).ToArray)
+                   Assert.Equal({"Archivio***Posta in arrivo***/tmp/dest", "Archivio***/tmp/dest"}, Forms.Form20.ListBox1.Items.Cast(Of String).ToArray)
                End Sub)
-        Assert.Equal({"Archivio***Posta in arrivo***/tmp/dest"}, File.ReadAllLines(Path.Combine(Cartella, "Pred.txt")))
-        Assert.Equal({"Dati aggiunti Correttamente", "Dati salvati Correttamente"}, Messaggi)
+        Assert.Equal({"Archivio***Posta in arrivo***/tmp/dest", "Archivio***/tmp/dest"}, File.ReadAllLines(Path.Combine(Cartella, "Pred.txt")))
+        Assert.Equal({"Dati aggiunti Correttamente", "Dati aggiunti Correttamente", "Dati salvati Correttamente"}, Messaggi)
     End Sub
 
     <Fact>
