@@ -116,7 +116,7 @@ Public Class Form1
 
             Dim version As Boolean = False
             ' Only code 1 sets the version flag. Code 2 does nothing here.
-            Select Case iCheck_Excel_Version_Installed()
+            Select Case iCheck_Outlook_Version_Installed()
                 Case 0
                     If ling = "english" Then
                         MsgBox("Outlook is not installed some features may not work correctly")
@@ -278,21 +278,21 @@ Public Class Form1
     ''' Returns 0 when the Outlook CurVer key is missing or reading it fails. Returns 1 when its
     ''' default value ends in 8 or 9, and 2 otherwise.
     ''' </summary>
-    Private Function iCheck_Excel_Version_Installed() As Integer
+    Private Function iCheck_Outlook_Version_Installed() As Integer
 
         Dim oReg_Key As RegistryKey = Nothing
         Dim stSubkey As String = String.Empty
         Dim stDefaultValue As String = String.Empty
         Dim stPattern As String = "[8-9]$"
 
-        iCheck_Excel_Version_Installed = 0
+        iCheck_Outlook_Version_Installed = 0
 
         Try
             oReg_Key = Registry.ClassesRoot.OpenSubKey("Outlook.Application\CurVer", False)
 
             'verify that the key is not empty
             If oReg_Key Is Nothing Then
-                iCheck_Excel_Version_Installed = 0
+                iCheck_Outlook_Version_Installed = 0
                 Exit Function
             End If
 
@@ -301,14 +301,14 @@ Public Class Form1
 
             'check the version number using regex
             If Regex.IsMatch(stDefaultValue, stPattern) Then
-                iCheck_Excel_Version_Installed = 1
+                iCheck_Outlook_Version_Installed = 1
             Else
-                iCheck_Excel_Version_Installed = 2
+                iCheck_Outlook_Version_Installed = 2
             End If
         Catch ex As Exception
 
             MsgBox(ex.ToString)
-            iCheck_Excel_Version_Installed = 0
+            iCheck_Outlook_Version_Installed = 0
 
         Finally
             ' close the key if opened
@@ -322,7 +322,7 @@ Public Class Form1
 
     Private Sub VersioneOutlookToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersioneOutlookToolStripMenuItem.Click
 
-        Select Case iCheck_Excel_Version_Installed()
+        Select Case iCheck_Outlook_Version_Installed()
             Case 0
                 MessageBox.Show("Outlook non è installato su questo pc", stTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Case 1

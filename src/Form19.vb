@@ -9,8 +9,8 @@ Public Class Form19
 
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim SQLite As SQLiteDataAdapter
-        Dim Command As Object
+        Dim SQLite_DA As SQLiteDataAdapter
+        Dim OleDB_ConnInserimento As OleDbConnection
         Dim SqliteConn As SQLiteConnection
         Dim SQLstring, Strconn As String
         Dim DS, DS2 As DataSet
@@ -59,16 +59,16 @@ Public Class Form19
             ' IDs are copied unchanged, so the next run resumes after the highest ID already
             ' exported.
             SQLstring = "SELECT * FROM ElencoMail WHERE ID > " & LastID
-            SQLite = New SQLiteDataAdapter(SQLstring, SqliteConn)
+            SQLite_DA = New SQLiteDataAdapter(SQLstring, SqliteConn)
             DS2 = New DataSet
-            SQLite.Fill(DS2, "ElencoMail")
+            SQLite_DA.Fill(DS2, "ElencoMail")
             If 1 = 1 Then
 
                 OleDB_Comando = New OleDbCommand
 
                 OleDB_ConnString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\email-studio.mdb"
-                Command = New OleDbConnection(OleDB_ConnString)
-                Command.Open()
+                OleDB_ConnInserimento = New OleDbConnection(OleDB_ConnString)
+                OleDB_ConnInserimento.Open()
 
                 ' With 5 rows, Maximum is 5 and the last value set below is 4.
                 PB1.Maximum = DS2.Tables(0).Rows.Count
@@ -114,7 +114,7 @@ Public Class Form19
 
                     mySqlInsert = "INSERT INTO ElencoMail (ID, NomeFile, Percorso, Cartella, MittenteNome, MittenteMail, DestinatarioNome, DestinatarioMail, Oggetto, Data) VALUES (@ID, @NomeFile, @Percorso, @Cartella, @MittenteNome, @MittenteMail, @DestinatarioNome, @DestinatarioMail, @Oggetto, @Data)"
 
-                    OleDB_Comando = New OleDbCommand(mySqlInsert, Command)
+                    OleDB_Comando = New OleDbCommand(mySqlInsert, OleDB_ConnInserimento)
 
                     With OleDB_Comando
 
@@ -140,7 +140,7 @@ Public Class Form19
                     PB1.Value = iterazione
                 Next
 
-                Command.Close()
+                OleDB_ConnInserimento.Close()
 
             End If
 
@@ -156,7 +156,7 @@ Public Class Form19
         Catch ex As Exception
             Timer1.Stop()
             If OleDB_Conn IsNot Nothing Then OleDB_Conn.Close()
-            If Command IsNot Nothing Then Command.Close()
+            If OleDB_ConnInserimento IsNot Nothing Then OleDB_ConnInserimento.Close()
             MsgBox("errore " & ex.Message)
             Me.Close()
         End Try

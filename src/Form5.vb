@@ -275,7 +275,7 @@ Public Class Form5
         Dim destinanome As String
         Dim data As String
         Dim rigamail As String
-        Dim destinamail As String
+        Dim nomeFile As String
         Dim contenut As String
         Dim errlog As System.IO.StreamWriter
         Dim errlog1 As System.IO.FileStream
@@ -286,11 +286,9 @@ Public Class Form5
             mittemail = ""
             destinanome = ""
             destimail = ""
-            ' Despite its name, this holds the file name without the folder, and it is stored as
-            ' NomeFile.
-            destinamail = fil.Remove(0, TextBox1.Text.Length + 1)
-            TextBox2.Text = destinamail
-            If destinamail.IndexOf(".eml") = -1 And destinamail.IndexOf(".msg") = -1 Then
+            nomeFile = fil.Remove(0, TextBox1.Text.Length + 1)
+            TextBox2.Text = nomeFile
+            If nomeFile.IndexOf(".eml") = -1 And nomeFile.IndexOf(".msg") = -1 Then
             Else
                 numero += 1
                 nometemp = TextBox1.Text & "\" & "temp" & "\" & numero.ToString & ".txt"
@@ -356,7 +354,7 @@ Public Class Form5
                 oggetto = contenut.Remove(0, contenut.IndexOf(vbCrLf & "Subject:", StringComparison.OrdinalIgnoreCase) + 11)
                 oggetto = oggetto.Remove(oggetto.IndexOf(vbCrLf))
 
-                Call aggiornaDB(destinamail, TextBox1.Text & "\", "", mittenome, mittemail, destinanome, destimail, oggetto, data)
+                Call aggiornaDB(nomeFile, TextBox1.Text & "\", "", mittenome, mittemail, destinanome, destimail, oggetto, data)
                 Return True
 
             End If
