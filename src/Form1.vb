@@ -175,7 +175,7 @@ Public Class Form1
 
         Catch ex As Exception
 
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
 
         End Try
 

@@ -226,8 +226,8 @@ Public Class Form4
     End Sub
     Public Sub cambiodata()
         Dim sepany, sepand As String
-        sepany = System.Globalization.CultureInfo.InstalledUICulture.DateTimeFormat.TimeSeparator.ToString
-        sepand = System.Globalization.CultureInfo.InstalledUICulture.DateTimeFormat.DateSeparator.ToString
+        sepany = System.Globalization.CultureInfo.InstalledUICulture.DateTimeFormat.TimeSeparator
+        sepand = System.Globalization.CultureInfo.InstalledUICulture.DateTimeFormat.DateSeparator
 
         Dim i As Integer
         Dim strdat, strtempo As String
@@ -360,7 +360,7 @@ Public Class Form4
                 conn.Open()
 
                 Dim sqlDelete As String
-                Dim cmd As Object
+                Dim cmd As SQLiteCommand
                 Dim rowsAffected As Integer
                 Dim i As Int32
                 Dim archivio As String
@@ -415,7 +415,7 @@ Public Class Form4
                     conn.Open()
 
                     Dim sqlUpdate As String
-                    Dim cmd As Object
+                    Dim cmd As SQLiteCommand
                     Dim rowsAffected As Integer
                     Dim i As Int32
 
@@ -483,7 +483,7 @@ Public Class Form4
                     conn.Open()
 
                     Dim sqlUpdate As String
-                    Dim cmd As Object
+                    Dim cmd As SQLiteCommand
                     Dim rowsAffected As Integer
                     Dim i As Int32
 
@@ -526,7 +526,7 @@ Public Class Form4
         Dim campo As String
         Dim wr As New StreamWriter(file, False)
         For a = 0 To DataGridView1.Columns.Count - 1
-            riga = riga & DataGridView1.Columns(a).Name.ToString & ";"
+            riga = riga & DataGridView1.Columns(a).Name & ";"
         Next
         riga = riga.Substring(0, riga.Length - 1)
         wr.WriteLine(riga)

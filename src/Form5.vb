@@ -180,7 +180,7 @@ Public Class Form5
                     Else
                         Dim errlog1 As System.IO.FileStream = System.IO.File.Open(TextBox1.Text & "\Errori.txt", System.IO.FileMode.Append)
                         Dim errlog As New System.IO.StreamWriter(errlog1)
-                        errlog.WriteLine(TextBox2.Text & " - " & ex.Message.ToString)
+                        errlog.WriteLine(TextBox2.Text & " - " & ex.Message)
                         errlog.Close()
                         errlog1.Close()
                     End If
@@ -363,7 +363,7 @@ Public Class Form5
         Catch ex As Exception
             errlog1 = System.IO.File.Open(TextBox1.Text & "\Errori.txt", System.IO.FileMode.Append)
             errlog = New System.IO.StreamWriter(errlog1)
-            errlog.WriteLine(TextBox2.Text & " - " & ex.Message.ToString)
+            errlog.WriteLine(TextBox2.Text & " - " & ex.Message)
             errlog.Close()
             errlog1.Close()
             Return False
@@ -414,7 +414,7 @@ Public Class Form5
             Do While rdr.Read()
                 ' This compares the second column of each row, so the check relies on that column
                 ' being NomeFile.
-                Dim readstring As String = rdr.GetString(1).ToString
+                Dim readstring As String = rdr.GetString(1)
                 If readstring = nome Then
                     ogg = True
                 End If
@@ -454,7 +454,7 @@ Public Class Form5
         Catch ex As Exception
             Dim errlog1 As System.IO.FileStream = System.IO.File.Open(TextBox1.Text & "\Errori.txt", System.IO.FileMode.Append)
             Dim errlog As New System.IO.StreamWriter(errlog1)
-            errlog.WriteLine(TextBox2.Text & " - " & ex.Message.ToString)
+            errlog.WriteLine(TextBox2.Text & " - " & ex.Message)
             errlog.Close()
             errlog1.Close()
         End Try
