@@ -51,18 +51,14 @@ Public Class Form11
         ModuleLing.Close()
     End Sub
     Private Sub elencoCartelle(ByVal StartFolder As Outlook.MAPIFolder, ByVal tv As System.Windows.Forms.TreeView, Optional ByVal Fold As Integer = 0)
-        Dim nome As String
-        nome = StartFolder.Name
         If StartFolder.DefaultItemType = Outlook.OlItemType.olMailItem Then
             tv.Nodes.Add(StartFolder.Name)
         End If
         Dim fol As Outlook.MAPIFolder = Nothing
         Dim i As Integer
-        Dim nome2 As String
         For i = 1 To StartFolder.Folders.Count
             Fold += 1
             fol = StartFolder.Folders.Item(i)
-            nome2 = fol.Name
             elencoCartelle(fol, tv)
         Next
         fol = Nothing
@@ -73,21 +69,17 @@ Public Class Form11
     ''' still searched.
     ''' </summary>
     Private Sub elencoCartelle2(ByVal StartFolder As Outlook.MAPIFolder, ByVal tv As System.Windows.Forms.TreeView, ByVal Madre As String)
-        Dim nome As String
-        nome = StartFolder.Name
         If StartFolder.DefaultItemType = Outlook.OlItemType.olMailItem Then
             tv.Nodes.Add(StartFolder.Name)
             TreeView2.Nodes.Add(Madre)
         End If
         Dim fol2 As Outlook.MAPIFolder = Nothing
         Dim i As Integer
-        Dim nome2 As String
         ' Madre is ByVal, so this lengthens the path only for this subtree. Names are joined with
         ' no separator, e.g. "Mailbox" + "Inbox" gives "MailboxInbox".
         Madre += StartFolder.Name
         For i = 1 To StartFolder.Folders.Count
             fol2 = StartFolder.Folders.Item(i)
-            nome2 = fol2.Name
             elencoCartelle2(fol2, tv, Madre)
         Next
         fol2 = Nothing
@@ -104,8 +96,6 @@ Public Class Form11
             ' Logs on with the "outlook" profile and no dialog. Any failure here or while listing
             ' folders closes the form.
             outgest.Session.Logon("outlook", "", False, True)
-            Dim objFolder As Outlook.MAPIFolder = Nothing
-            objFolder = outgest.Session.Folders.GetFirst
             Dim i As Integer
             For i = 1 To outgest.Session.Folders.Count
                 elencoCartelle2(outgest.Session.Folders.Item(i), TreeView1, "")

@@ -27,7 +27,6 @@ Public Class Form19
 
             ' 1- Recupera il valore più grande del campo ID esistente
             LastID = 0
-            OleDB_Conn = New OleDb.OleDbConnection
             DS = New DataSet
             Strconn = "Provider=Microsoft.Jet.OLEDB.4.0;"
             Strconn += "Data Source=" & Application.StartupPath & "\email-studio.mdb;"
@@ -64,7 +63,6 @@ Public Class Form19
             SQLite_DA.Fill(DS2, "ElencoMail")
             If 1 = 1 Then
 
-                OleDB_Comando = New OleDbCommand
 
                 OleDB_ConnString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\email-studio.mdb"
                 OleDB_ConnInserimento = New OleDbConnection(OleDB_ConnString)

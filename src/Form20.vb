@@ -21,10 +21,6 @@ Public Class Form20
         Try
             [NameSpace].Session.Logon("outlook", "", False, True)
 
-            Dim oFoldersRoot As Outlook.MAPIFolder
-
-            oFoldersRoot = Nothing
-            oFoldersRoot = [NameSpace].Session.Folders.GetFirst
             ' Outlook collections are indexed from 1.
             For i As Integer = 1 To [NameSpace].Session.Folders.Count
                 elencoCartelle2([NameSpace].Session.Folders.Item(i), TreeView1, "")
@@ -38,14 +34,11 @@ Public Class Form20
         End Try
 
         olApp = Nothing
-        Dim ris As Short
         Try
             If My.Computer.FileSystem.FileExists(Application.StartupPath() + "\Pred.txt") = True Then
 
                 Dim objReader As New System.IO.StreamReader(Application.StartupPath() + "\Pred.txt")
                 Dim line As String
-                line = ""
-                ris = 0
                 ListBox1.Items.Clear()
                 Do While objReader.EndOfStream() = False
                     line = objReader.ReadLine()
@@ -66,7 +59,6 @@ Public Class Form20
         objReader.Close()
     End Sub
     Private Sub elencoCartelle(ByVal StartFolder As Outlook.MAPIFolder, ByVal tv As System.Windows.Forms.TreeView, Optional ByVal Fold As Integer = 0)
-        Dim s As String = StartFolder.Name
         If StartFolder.DefaultItemType = Outlook.OlItemType.olMailItem Then
             tv.Nodes.Add(StartFolder.Name)
         End If
@@ -74,7 +66,6 @@ Public Class Form20
         For i As Integer = 1 To StartFolder.Folders.Count
             Fold = Fold + 1
             oFolder = StartFolder.Folders(i)
-            Dim nome As String = oFolder.Name
             elencoCartelle(oFolder, tv)
         Next
 
@@ -89,7 +80,6 @@ Public Class Form20
     ''' "Mail***Inbox" and "MailInbox***Old".
     ''' </summary>
     Private Sub elencoCartelle2(ByVal StartFolder As Outlook.MAPIFolder, ByVal tv As System.Windows.Forms.TreeView, ByVal Madre As String)
-        Dim s As String = StartFolder.Name
         If StartFolder.DefaultItemType = Outlook.OlItemType.olMailItem Then
             tv.Nodes.Add(StartFolder.Name)
             If Madre <> "" Then
@@ -102,7 +92,6 @@ Public Class Form20
         Dim oFolder As Outlook.MAPIFolder = Nothing
         For i As Integer = 1 To StartFolder.Folders.Count
             oFolder = StartFolder.Folders(i)
-            Dim nome As String = oFolder.Name
 
             elencoCartelle2(oFolder, tv, Madre)
 

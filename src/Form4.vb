@@ -361,7 +361,6 @@ Public Class Form4
 
                 Dim sqlDelete As String
                 Dim cmd As SQLiteCommand
-                Dim rowsAffected As Integer
                 Dim i As Int32
                 Dim archivio As String
                 For i = 0 To DataGridView1.SelectedRows.Count - 1
@@ -387,7 +386,7 @@ Public Class Form4
                     ' place.
                     sqlDelete = "DELETE From  ElencoMail WHERE ID = " & CInt(DataGridView1.SelectedRows(i).Cells(0).Value)
                     cmd = New SQLiteCommand(sqlDelete, conn)
-                    rowsAffected = cmd.ExecuteNonQuery()
+                    cmd.ExecuteNonQuery()
                 Next
                 conn.Close()
                 MsgBox("Archivio aggiornato")
@@ -416,13 +415,12 @@ Public Class Form4
 
                     Dim sqlUpdate As String
                     Dim cmd As SQLiteCommand
-                    Dim rowsAffected As Integer
                     Dim i As Int32
 
                     For i = 0 To DataGridView1.SelectedRows.Count - 1
                         sqlUpdate = "UPDATE ElencoMail SET Oggetto = '" & Form2.Rimpiazza(nuovOggetto) & "' WHERE ID = " & CInt(DataGridView1.SelectedRows(i).Cells(0).Value)
                         cmd = New SQLiteCommand(sqlUpdate, conn)
-                        rowsAffected = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     Next
                     conn.Close()
                     MsgBox("Archivio aggiornato")
@@ -484,13 +482,12 @@ Public Class Form4
 
                     Dim sqlUpdate As String
                     Dim cmd As SQLiteCommand
-                    Dim rowsAffected As Integer
                     Dim i As Int32
 
                     For i = 0 To DataGridView1.SelectedRows.Count - 1
                         sqlUpdate = "UPDATE ElencoMail SET Cartella = '" & Form2.Rimpiazza(nuovaCartella) & "' WHERE ID = " & CInt(DataGridView1.SelectedRows(i).Cells(0).Value)
                         cmd = New SQLiteCommand(sqlUpdate, conn)
-                        rowsAffected = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     Next
                     conn.Close()
                     MsgBox("Archivio aggiornato")

@@ -123,7 +123,6 @@ Public Class Form5
                             msg = Nothing
                             'now msg is open
                             msg = objApp.CreateItemFromTemplate(fns)
-                            Dim recips As String = ""
                             oggett = msg.Subject
 
                             ' In VB a string equals Nothing when it is null or empty, so both
@@ -394,8 +393,6 @@ Public Class Form5
         Dim param4 As System.Data.SQLite.SQLiteParameter
         Dim prmt As System.Data.SQLite.SQLiteParameter
         Dim cmd1 As System.Data.SQLite.SQLiteCommand
-        Dim ret As Integer
-        Dim dataadapt1 As System.Data.SQLite.SQLiteDataAdapter
         Dim cmd As System.Data.SQLite.SQLiteCommand
 
         Dim ogg As Boolean = False
@@ -405,7 +402,6 @@ Public Class Form5
             Query7 = "SELECT * FROM ElencoMail WHERE NomeFile = @nome"
             param4 = New System.Data.SQLite.SQLiteParameter("@nome", DbType.String)
             param4.Value = nome
-            dataadapt1 = New System.Data.SQLite.SQLiteDataAdapter(Query7, myCon)
             cmd = New System.Data.SQLite.SQLiteCommand(Query7, myCon)
             cmd.Parameters.Add(param4)
             myCon.Open()
@@ -444,7 +440,7 @@ Public Class Form5
                 cmd1.Parameters.AddWithValue("@destinatarioMail", Rimpiazza(destinatarioMail).Replace("''", "'"))
                 cmd1.Parameters.AddWithValue("@oggetto", Rimpiazza(oggetto).Replace("''", "'"))
                 cmd1.Parameters.AddWithValue("@data", data)
-                ret = cmd1.ExecuteNonQuery()
+                cmd1.ExecuteNonQuery()
                 ' The counter lives as text in TextBox3. It is parsed, incremented and written
                 ' back.
                 TextBox3.Text = CInt(TextBox3.Text) + 1

@@ -90,11 +90,6 @@ Public Class Folders
             Return New MAPIFolder(percorsi(CInt(indice) - 1))
         End Get
     End Property
-
-    Public Function GetFirst() As MAPIFolder
-        If percorsi.Count = 0 Then Return Nothing
-        Return Item(1)
-    End Function
 End Class
 
 Public Class MAPIFolder
