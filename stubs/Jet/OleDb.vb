@@ -8,9 +8,6 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
         Friend Connessione As SQLiteConnection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal connectionString As String)
             Dim file As String = ""
             For Each parte As String In connectionString.Split(";"c)
@@ -29,10 +26,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
-        Private Comando As New SQLiteCommand
-
-        Public Sub New()
-        End Sub
+        Private ReadOnly Comando As SQLiteCommand
 
         Public Sub New(ByVal sql As String, ByVal connessione As OleDbConnection)
             Comando = New SQLiteCommand(sql, connessione.Connessione)
